@@ -111,7 +111,7 @@ Public Class Form1
                 Next
                 ' Shows the bar as full even after an abort.
                 ProgressBar1.Value = ProgressBar1.Maximum
-            Case Is > 10000, Is < 100000
+            Case 10000 To 100000
                 ' Worked example: 50000 bytes gives Maximum 50 and 51 passes, each appending the
                 ' shorter block.
                 ProgressBar1.Maximum = newfile.Length / 1000
