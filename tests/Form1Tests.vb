@@ -55,6 +55,13 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    ''' <summary>Both lists hold the paths, and the total bar has one step a queued file.</summary>
+    Private Sub AssertQueued(ParamArray paths As String())
+        Assert.Equal(paths, form.ListBox3.Items.Cast(Of String))
+        Assert.Equal(paths, form.ListBox2.Items.Cast(Of String))
+        Assert.Equal(paths.Length, form.ProgressBar2.Maximum)
+    End Sub
+
     Private Function Log() As String()
         Return form.ListBox1.Items.Cast(Of String).ToArray()
     End Function
@@ -71,9 +78,7 @@ Public Class Form1Tests
     Public Sub DragDrop_QueuesEachFileOnce()
         Dim a = NewFile("a.txt", 5), b = NewFile("b.txt", 5)
         Drop(a, b, a)
-        Assert.Equal({a, b}, form.ListBox3.Items.Cast(Of String))
-        Assert.Equal({a, b}, form.ListBox2.Items.Cast(Of String))
-        Assert.Equal(2, form.ProgressBar2.Maximum)
+        AssertQueued(a, b)
     End Sub
 
     <Fact>
@@ -82,9 +87,7 @@ Public Class Form1Tests
         Drop(a, b)
         form.ListBox3.SelectedIndex = 0
         form.Button3.PerformClick()
-        Assert.Equal({b}, form.ListBox3.Items.Cast(Of String))
-        Assert.Equal({b}, form.ListBox2.Items.Cast(Of String))
-        Assert.Equal(1, form.ProgressBar2.Maximum)
+        AssertQueued(b)
     End Sub
 
     <Fact>
