@@ -66,6 +66,11 @@ Public Class Form1
         Dim newfile As New System.IO.FileInfo(path)
         addOutputInfoToListbox1("______________________________________________________")
         addOutputInfoToListbox1("Processing... " & newfile.Name)
+        ' A folder or a file gone from disk has no length: it is logged as not found and skipped.
+        If Not newfile.Exists Then
+            deleteFile(path)
+            Exit Sub
+        End If
         addOutputInfoToListbox1("File size of " & newfile.Name & " is " & newfile.Length & " bytes")
         addOutputInfoToListbox1("Started to generate new content for file " & newfile.Name)
 

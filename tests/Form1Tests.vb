@@ -93,8 +93,12 @@ Public Class Form1Tests
     <Fact>
     Public Sub Destroy_OverwritesAndDeletesEachFileThenReports()
         Dim big = NewFile("big.bin", 150000), small = NewFile("small.txt", 20)
-        Drop(big, small)
+        ' A dropped folder has no content to overwrite: it is reported as not found and the run goes on.
+        Dim subfolder = Directory.CreateDirectory(Path.Combine(folder, "sub")).FullName
+        Drop(subfolder, big, small)
         ClickDestroy()
+        Assert.True(Directory.Exists(subfolder))
+        Assert.Contains(Log(), Function(line) line.EndsWith("File not found : sub"))
         Assert.False(File.Exists(big))
         Assert.False(File.Exists(small))
         Assert.Contains(Log(), Function(line) line.EndsWith("File deleted : big.bin"))
