@@ -159,10 +159,10 @@ Public Class Form1
             Try
                 ' False means overwrite, not append, so the old content is replaced from the
                 ' start.
-                Dim MyFile As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path, False)
-                ' WriteLine adds a line break after the filler.
-                MyFile.WriteLine(shit)
-                MyFile.Close()
+                Using MyFile As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path, False)
+                    ' WriteLine adds a line break after the filler.
+                    MyFile.WriteLine(shit)
+                End Using
                 addOutputInfoToListbox1("File now overwritten with the new generated data.")
                 filecontentchanged += 1
             Catch ex As Exception
@@ -380,6 +380,7 @@ Public Class Form1
             If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
                 e.Graphics.FillRectangle(myBrush, e.Bounds)
             End If
+            myBrush.Dispose()
 
 
             ' Draw the current item text based on the current Font 
@@ -412,6 +413,7 @@ Public Class Form1
             If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
                 e.Graphics.FillRectangle(myBrush, e.Bounds)
             End If
+            myBrush.Dispose()
 
 
             ' Draw the current item text based on the current Font 
