@@ -45,12 +45,12 @@ Public Class Form1
     ''' </summary>
     Private Sub ListBox3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox3.DragDrop
         For Each file As String In e.Data.GetData(DataFormats.FileDrop)
-            Dim dill As New System.IO.FileInfo(file)
+            Dim addedFile As New System.IO.FileInfo(file)
             ' ListBox2 is a hidden copy of ListBox3 that the run walks. The duplicate check uses
             ' it, so both lists must always get the same add or remove.
-            If Not ListBox2.Items.Contains(dill.FullName) Then
-                ListBox2.Items.Add(dill.FullName)
-                ListBox3.Items.Add(dill.FullName)
+            If Not ListBox2.Items.Contains(addedFile.FullName) Then
+                ListBox2.Items.Add(addedFile.FullName)
+                ListBox3.Items.Add(addedFile.FullName)
                 ' Keeps the overall bar's range equal to the number of queued files, one step per
                 ' file.
                 ProgressBar2.Maximum = ListBox2.Items.Count
@@ -343,10 +343,10 @@ Public Class Form1
         Dim dr As DialogResult = OpenFileDialog1.ShowDialog
         If dr = Windows.Forms.DialogResult.OK Then
             For Each file As String In OpenFileDialog1.FileNames
-                Dim dill As New System.IO.FileInfo(file)
-                If Not ListBox2.Items.Contains(dill.FullName) Then
-                    ListBox2.Items.Add(dill.FullName)
-                    ListBox3.Items.Add(dill.FullName)
+                Dim addedFile As New System.IO.FileInfo(file)
+                If Not ListBox2.Items.Contains(addedFile.FullName) Then
+                    ListBox2.Items.Add(addedFile.FullName)
+                    ListBox3.Items.Add(addedFile.FullName)
                     ProgressBar2.Maximum = ListBox2.Items.Count
                 End If
             Next
