@@ -166,7 +166,7 @@ Public Class Form1
                 addOutputInfoToListbox1("File now overwritten with the new generated data.")
                 filecontentchanged += 1
             Catch ex As Exception
-                addOutputInfoToListbox1("FAIL to write, no persmission to write. : " & newfile.Name.ToString)
+                addOutputInfoToListbox1("FAIL to write, no persmission to write. : " & newfile.Name)
             End Try
             ProgressBar1.Value = 0
             ' Deletion is tried even when the overwrite failed.
@@ -192,13 +192,13 @@ Public Class Form1
         If System.IO.File.Exists(path) = True Then
             Try
                 System.IO.File.Delete(path)
-                addOutputInfoToListbox1("File deleted : " & newfile.Name.ToString)
+                addOutputInfoToListbox1("File deleted : " & newfile.Name)
                 counter_DeletedFiles += 1
             Catch ex As Exception
-                addOutputInfoToListbox1("There was an error deleting the file : " & newfile.Name.ToString)
+                addOutputInfoToListbox1("There was an error deleting the file : " & newfile.Name)
             End Try
         Else
-            addOutputInfoToListbox1("File not found : " & newfile.Name.ToString)
+            addOutputInfoToListbox1("File not found : " & newfile.Name)
         End If
         Try
             ' Past the last item this throws, and the error is swallowed.
@@ -340,8 +340,7 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         OpenFileDialog1.Multiselect = True
         OpenFileDialog1.Title = "Talbetor - ScrapIt - Manually find files..."
-        Dim dr As DialogResult = OpenFileDialog1.ShowDialog
-        If dr = Windows.Forms.DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each file As String In OpenFileDialog1.FileNames
                 Dim addedFile As New System.IO.FileInfo(file)
                 If Not ListBox2.Items.Contains(addedFile.FullName) Then
